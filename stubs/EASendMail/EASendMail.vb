@@ -48,7 +48,7 @@ Namespace EASendMail
     Public Class SmtpServer
 
         Friend ReadOnly Server As String
-        Public Property ConnectType As SmtpConnectType = SmtpConnectType.ConnectNormal
+        Public Property ConnectType As SmtpConnectType
         Public Property Port As Integer = 25
         Public Property User As String
         Public Property Password As String
