@@ -37,7 +37,7 @@ Namespace EASendMail
         Public Property From As MailAddress
         Public Property Subject As String
         Public Property HtmlBody As String
-        Public Property Charset As String = "utf-8"
+        Public Property Charset As String
 
         Public Sub New(ByVal licenceCode As String)
             Me.LicenceCode = licenceCode
@@ -49,7 +49,7 @@ Namespace EASendMail
 
         Friend ReadOnly Server As String
         Public Property ConnectType As SmtpConnectType
-        Public Property Port As Integer = 25
+        Public Property Port As Integer
         Public Property User As String
         Public Property Password As String
 
