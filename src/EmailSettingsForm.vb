@@ -255,8 +255,7 @@ Public Class EmailSettingsForm
             ' Set SMTP server address here.
             objSmtpServer = New SmtpServer(Me.ServerBox.Text.Trim)
 
-            ' These labels map to SmtpConnectType by value, not by name: "TLS" uses
-            ' ConnectSTARTTLS, "StartTLS" uses ConnectNormal, "SSL" uses ConnectSSLAuto and
+            ' "TLS" and "StartTLS" both use ConnectSTARTTLS, "SSL" uses ConnectSSLAuto and
             ' "Direct" uses ConnectDirectSSL. "TryTLS" is not in the list added in Load but is
             ' accepted when typed. The comparison is case-sensitive.
             If Me.ConnectionTypeBox.Text.Trim = "TryTLS" Then
@@ -268,7 +267,7 @@ Public Class EmailSettingsForm
             ElseIf Me.ConnectionTypeBox.Text.Trim = "Direct" Then
                 objSmtpServer.ConnectType = SmtpConnectType.ConnectDirectSSL
             ElseIf Me.ConnectionTypeBox.Text.Trim = "StartTLS" Then
-                objSmtpServer.ConnectType = SmtpConnectType.ConnectNormal
+                objSmtpServer.ConnectType = SmtpConnectType.ConnectSTARTTLS
             Else
                 Call EnableButtons()
                 intAnswer = MsgBox("Error: Invalid connection type specified.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error")

@@ -23,7 +23,7 @@ Friend Module FormDriver
             .Port = "2525"
             .Username = "monitor"
             .Password = AppState.StringCipher.EncryptString(SettingsModule.PasswordEncryptionProvider, SettingsModule.PasswordEncryptionKey, StoredPassword)
-            .ConnectionType = "StartTLS"
+            .ConnectionType = "SSL"
             .Save()
         End With
 

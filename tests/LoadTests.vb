@@ -12,7 +12,7 @@ Public Class LoadTests
             Assert.Equal("127.0.0.1", window.ServerBox.Text)
             Assert.Equal("2525", window.PortBox.Text)
             Assert.Equal("monitor", window.UsernameBox.Text)
-            Assert.Equal("StartTLS", window.ConnectionTypeBox.Text)
+            Assert.Equal("SSL", window.ConnectionTypeBox.Text)
             Assert.Equal({"TLS", "SSL", "Direct", "StartTLS"}, window.ConnectionTypeBox.Items.Cast(Of String)())
             Assert.Matches("^z+$", window.PasswordDisplay.Text)
             Assert.InRange(window.PasswordDisplay.Text.Length, StoredPassword.Length, StoredPassword.Length + 4)

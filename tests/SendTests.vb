@@ -26,6 +26,7 @@ Public Class SendTests
     <Theory>
     <InlineData("To", "", "Error: This instance of the IP Address Monitor program is not activated. Activate now if you purchased the addon or want to free trial. Click Contact Usa and we will send you a key.")>
     <InlineData("ConnectionType", "Plain", "Error: Invalid connection type specified.")>
+    <InlineData("ConnectionType", "StartTLS", NotSent)>
     <InlineData("Port", "25x", NotSent)>
     <InlineData("Password", "wrong", NotSent)>
     Public Sub SendingWithABadValueShowsItsMessageAndDeliversNothing(ByVal field As String, ByVal value As String, ByVal expected As String)

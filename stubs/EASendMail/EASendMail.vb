@@ -7,7 +7,6 @@ Imports MimeKit
 Namespace EASendMail
 
     Public Enum SmtpConnectType
-        ConnectNormal = SecureSocketOptions.None
         ConnectSSLAuto = SecureSocketOptions.Auto
         ConnectSTARTTLS = SecureSocketOptions.StartTls
         ConnectDirectSSL = SecureSocketOptions.SslOnConnect
