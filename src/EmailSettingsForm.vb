@@ -95,6 +95,12 @@ Public Class EmailSettingsForm
             'Based on results from Yes/No prompt
             If intAnswer = 6 Then
                 SaveSettings()
+                ' SaveSettings clears HasUnsavedChanges only once the settings are written. After a
+                ' failed check the window stays open with the edits.
+                If HasUnsavedChanges = True Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
             ' Cleared before Me.Close so that a further closing pass does not prompt again.
             HasUnsavedChanges = False
@@ -169,6 +175,7 @@ Public Class EmailSettingsForm
         SettingsModule.Settings.ConnectionType = Me.ConnectionTypeBox.Text.Trim
         'Save all settings above to disk
         SettingsModule.Settings.Save()
+        HasUnsavedChanges = False
 
         intAnswer = MsgBox("All settings were saved.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Error")
 

@@ -37,7 +37,7 @@ Public Class SaveTests
     End Sub
 
     <Fact>
-    Public Sub SaveWithAnEmptyRequiredFieldShowsItsMessageAndStoresNothing()
+    Public Sub SaveWithAnEmptyRequiredFieldShowsItsMessageKeepsTheWindowOpenAndStoresNothing()
 
         StoreSettings()
         Dim window As EmailSettingsForm = OpenWindow()
@@ -45,7 +45,12 @@ Public Class SaveTests
         window.FromNameBox.Text = " "
 
         Dim texts As List(Of String) = Answering(Sub() window.CancelButton.PerformClick(), {DialogResult.Yes})
-        window.Dispose()
+        Try
+            Assert.True(window.Visible)
+            Assert.Equal("me@example.org", window.ToAddressBox.Text)
+        Finally
+            CloseQuietly(window)
+        End Try
 
         Assert.Equal({ClosePrompt, "Error: email from name. What name do you want this email to originate from?"}, texts)
         Assert.Equal("alerts@example.com", SettingsModule.Settings.ToEmailAddress)
