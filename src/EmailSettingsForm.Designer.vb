@@ -26,7 +26,7 @@ Partial Class EmailSettingsForm
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(EmailSettingsForm))
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.TitleLabel = New System.Windows.Forms.Label()
-        Me.CancelButton = New System.Windows.Forms.Button()
+        Me.SaveButton = New System.Windows.Forms.Button()
         Me.ToAddressBox = New System.Windows.Forms.TextBox()
         Me.ToLabel = New System.Windows.Forms.Label()
         Me.SendButton = New System.Windows.Forms.Button()
@@ -74,16 +74,16 @@ Partial Class EmailSettingsForm
         Me.TitleLabel.Text = "E-Mail Settings"
         Me.TitleLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'CancelButton
+        'SaveButton
         '
-        Me.CancelButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CancelButton.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
-        Me.CancelButton.Location = New System.Drawing.Point(237, 369)
-        Me.CancelButton.Name = "btnSave"
-        Me.CancelButton.Size = New System.Drawing.Size(160, 50)
-        Me.CancelButton.TabIndex = 10
-        Me.CancelButton.Text = "Save"
-        Me.CancelButton.UseVisualStyleBackColor = True
+        Me.SaveButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SaveButton.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
+        Me.SaveButton.Location = New System.Drawing.Point(237, 369)
+        Me.SaveButton.Name = "btnSave"
+        Me.SaveButton.Size = New System.Drawing.Size(160, 50)
+        Me.SaveButton.TabIndex = 10
+        Me.SaveButton.Text = "Save"
+        Me.SaveButton.UseVisualStyleBackColor = True
         '
         'ToAddressBox
         '
@@ -325,7 +325,7 @@ Partial Class EmailSettingsForm
         Me.Controls.Add(Me.SendButton)
         Me.Controls.Add(Me.ToLabel)
         Me.Controls.Add(Me.ToAddressBox)
-        Me.Controls.Add(Me.CancelButton)
+        Me.Controls.Add(Me.SaveButton)
         Me.Controls.Add(Me.TitleLabel)
         Me.Controls.Add(Me.PictureBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -342,7 +342,7 @@ Partial Class EmailSettingsForm
 
     Private WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
-    Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents SaveButton As System.Windows.Forms.Button
     Friend WithEvents ToAddressBox As System.Windows.Forms.TextBox
     Friend WithEvents ToLabel As System.Windows.Forms.Label
     Friend WithEvents SendButton As System.Windows.Forms.Button

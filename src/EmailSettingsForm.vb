@@ -74,7 +74,7 @@ Public Class EmailSettingsForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
 
         ' This button is labelled Save but only closes the form. Settings are written in
         ' FormClosing, and only when there are unsaved changes and the user answers Yes.
@@ -334,9 +334,9 @@ Public Class EmailSettingsForm
     ''' <remarks></remarks>
     Private Sub DisableButtons()
 
-        ' CancelButton is the Save button, and the field shadows Form.CancelButton. DoEvents below
-        ' lets the disabled state repaint before blocking work such as SendMail on the UI thread.
-        Me.CancelButton.Enabled = False
+        ' DoEvents below lets the disabled state repaint before blocking work such as SendMail on
+        ' the UI thread.
+        Me.SaveButton.Enabled = False
         Me.SendButton.Enabled = False
         Application.DoEvents()
 
@@ -348,7 +348,7 @@ Public Class EmailSettingsForm
     ''' <remarks></remarks>
     Private Sub EnableButtons()
 
-        Me.CancelButton.Enabled = True
+        Me.SaveButton.Enabled = True
         Me.SendButton.Enabled = True
         Application.DoEvents()
 

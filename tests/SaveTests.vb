@@ -15,7 +15,7 @@ Public Class SaveTests
         window.UsernameBox.Text = " alerts "
         window.ConnectionTypeBox.Text = "Direct"
 
-        Dim texts As List(Of String) = Answering(Sub() window.CancelButton.PerformClick(), {DialogResult.Yes})
+        Dim texts As List(Of String) = Answering(Sub() window.SaveButton.PerformClick(), {DialogResult.Yes})
         window.Dispose()
 
         Assert.Equal({ClosePrompt, "All settings were saved."}, texts)
@@ -44,7 +44,7 @@ Public Class SaveTests
         window.ToAddressBox.Text = "me@example.org"
         window.FromNameBox.Text = " "
 
-        Dim texts As List(Of String) = Answering(Sub() window.CancelButton.PerformClick(), {DialogResult.Yes})
+        Dim texts As List(Of String) = Answering(Sub() window.SaveButton.PerformClick(), {DialogResult.Yes})
         Try
             Assert.True(window.Visible)
             Assert.Equal("me@example.org", window.ToAddressBox.Text)
