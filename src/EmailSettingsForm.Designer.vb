@@ -68,7 +68,7 @@ Partial Class EmailSettingsForm
         Me.TitleLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TitleLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.TitleLabel.Location = New System.Drawing.Point(108, 10)
-        Me.TitleLabel.Name = "lblSettings"
+        Me.TitleLabel.Name = "TitleLabel"
         Me.TitleLabel.Size = New System.Drawing.Size(199, 48)
         Me.TitleLabel.TabIndex = 12
         Me.TitleLabel.Text = "E-Mail Settings"
@@ -79,7 +79,7 @@ Partial Class EmailSettingsForm
         Me.SaveButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SaveButton.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.SaveButton.Location = New System.Drawing.Point(237, 369)
-        Me.SaveButton.Name = "btnSave"
+        Me.SaveButton.Name = "SaveButton"
         Me.SaveButton.Size = New System.Drawing.Size(160, 50)
         Me.SaveButton.TabIndex = 10
         Me.SaveButton.Text = "Save"
@@ -90,7 +90,7 @@ Partial Class EmailSettingsForm
         Me.ToAddressBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ToAddressBox.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.ToAddressBox.Location = New System.Drawing.Point(52, 82)
-        Me.ToAddressBox.Name = "txtToEmailAddress"
+        Me.ToAddressBox.Name = "ToAddressBox"
         Me.ToAddressBox.Size = New System.Drawing.Size(361, 22)
         Me.ToAddressBox.TabIndex = 0
         '
@@ -100,7 +100,7 @@ Partial Class EmailSettingsForm
         Me.ToLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ToLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.ToLabel.Location = New System.Drawing.Point(49, 64)
-        Me.ToLabel.Name = "lbl01"
+        Me.ToLabel.Name = "ToLabel"
         Me.ToLabel.Size = New System.Drawing.Size(105, 15)
         Me.ToLabel.TabIndex = 14
         Me.ToLabel.Text = "Send Alerts To:"
@@ -110,7 +110,7 @@ Partial Class EmailSettingsForm
         Me.SendButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SendButton.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.SendButton.Location = New System.Drawing.Point(51, 370)
-        Me.SendButton.Name = "btnTestSettings"
+        Me.SendButton.Name = "SendButton"
         Me.SendButton.Size = New System.Drawing.Size(157, 51)
         Me.SendButton.TabIndex = 8
         Me.SendButton.Text = "Send Test E-mail"
@@ -120,7 +120,7 @@ Partial Class EmailSettingsForm
         '
         Me.SeparatorLabel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.SeparatorLabel.Location = New System.Drawing.Point(21, 115)
-        Me.SeparatorLabel.Name = "lbl02"
+        Me.SeparatorLabel.Name = "SeparatorLabel"
         Me.SeparatorLabel.Size = New System.Drawing.Size(427, 3)
         Me.SeparatorLabel.TabIndex = 15
         '
@@ -130,7 +130,7 @@ Partial Class EmailSettingsForm
         Me.SubtitleLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SubtitleLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.SubtitleLabel.Location = New System.Drawing.Point(131, 123)
-        Me.SubtitleLabel.Name = "Label3"
+        Me.SubtitleLabel.Name = "SubtitleLabel"
         Me.SubtitleLabel.Size = New System.Drawing.Size(177, 18)
         Me.SubtitleLabel.TabIndex = 16
         Me.SubtitleLabel.Text = "From E-mail Account:"
@@ -141,7 +141,7 @@ Partial Class EmailSettingsForm
         Me.FromNameLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FromNameLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.FromNameLabel.Location = New System.Drawing.Point(49, 144)
-        Me.FromNameLabel.Name = "Label7"
+        Me.FromNameLabel.Name = "FromNameLabel"
         Me.FromNameLabel.Size = New System.Drawing.Size(106, 15)
         Me.FromNameLabel.TabIndex = 17
         Me.FromNameLabel.Text = "From Name:"
@@ -151,7 +151,7 @@ Partial Class EmailSettingsForm
         Me.FromNameBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FromNameBox.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.FromNameBox.Location = New System.Drawing.Point(52, 162)
-        Me.FromNameBox.Name = "txtFromName"
+        Me.FromNameBox.Name = "FromNameBox"
         Me.FromNameBox.Size = New System.Drawing.Size(156, 22)
         Me.FromNameBox.TabIndex = 1
         '
@@ -161,7 +161,7 @@ Partial Class EmailSettingsForm
         Me.FromAddressLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FromAddressLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.FromAddressLabel.Location = New System.Drawing.Point(49, 197)
-        Me.FromAddressLabel.Name = "Label5"
+        Me.FromAddressLabel.Name = "FromAddressLabel"
         Me.FromAddressLabel.Size = New System.Drawing.Size(121, 15)
         Me.FromAddressLabel.TabIndex = 18
         Me.FromAddressLabel.Text = "From E-mail Address:"
@@ -171,7 +171,7 @@ Partial Class EmailSettingsForm
         Me.FromAddressBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FromAddressBox.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.FromAddressBox.Location = New System.Drawing.Point(52, 215)
-        Me.FromAddressBox.Name = "txtFromAddress"
+        Me.FromAddressBox.Name = "FromAddressBox"
         Me.FromAddressBox.Size = New System.Drawing.Size(156, 22)
         Me.FromAddressBox.TabIndex = 2
         '
@@ -181,7 +181,7 @@ Partial Class EmailSettingsForm
         Me.ServerLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ServerLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.ServerLabel.Location = New System.Drawing.Point(49, 249)
-        Me.ServerLabel.Name = "Label8"
+        Me.ServerLabel.Name = "ServerLabel"
         Me.ServerLabel.Size = New System.Drawing.Size(96, 15)
         Me.ServerLabel.TabIndex = 19
         Me.ServerLabel.Text = "SMTP Server:"
@@ -191,7 +191,7 @@ Partial Class EmailSettingsForm
         Me.ServerBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ServerBox.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.ServerBox.Location = New System.Drawing.Point(52, 267)
-        Me.ServerBox.Name = "txtServerAddress"
+        Me.ServerBox.Name = "ServerBox"
         Me.ServerBox.Size = New System.Drawing.Size(156, 22)
         Me.ServerBox.TabIndex = 3
         '
@@ -201,7 +201,7 @@ Partial Class EmailSettingsForm
         Me.UsernameLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.UsernameLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.UsernameLabel.Location = New System.Drawing.Point(254, 197)
-        Me.UsernameLabel.Name = "Label9"
+        Me.UsernameLabel.Name = "UsernameLabel"
         Me.UsernameLabel.Size = New System.Drawing.Size(66, 15)
         Me.UsernameLabel.TabIndex = 20
         Me.UsernameLabel.Text = "Username:"
@@ -211,7 +211,7 @@ Partial Class EmailSettingsForm
         Me.UsernameBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.UsernameBox.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.UsernameBox.Location = New System.Drawing.Point(257, 215)
-        Me.UsernameBox.Name = "lbl05"
+        Me.UsernameBox.Name = "UsernameBox"
         Me.UsernameBox.Size = New System.Drawing.Size(156, 22)
         Me.UsernameBox.TabIndex = 5
         '
@@ -221,7 +221,7 @@ Partial Class EmailSettingsForm
         Me.PasswordLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PasswordLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.PasswordLabel.Location = New System.Drawing.Point(255, 249)
-        Me.PasswordLabel.Name = "txtPort"
+        Me.PasswordLabel.Name = "PasswordLabel"
         Me.PasswordLabel.Size = New System.Drawing.Size(152, 15)
         Me.PasswordLabel.TabIndex = 21
         Me.PasswordLabel.Text = "Password:"
@@ -232,7 +232,7 @@ Partial Class EmailSettingsForm
         Me.PortLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PortLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.PortLabel.Location = New System.Drawing.Point(254, 144)
-        Me.PortLabel.Name = "lbl10"
+        Me.PortLabel.Name = "PortLabel"
         Me.PortLabel.Size = New System.Drawing.Size(31, 15)
         Me.PortLabel.TabIndex = 22
         Me.PortLabel.Text = "Port:"
@@ -242,7 +242,7 @@ Partial Class EmailSettingsForm
         Me.PortBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PortBox.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.PortBox.Location = New System.Drawing.Point(257, 162)
-        Me.PortBox.Name = "txtPassword"
+        Me.PortBox.Name = "PortBox"
         Me.PortBox.Size = New System.Drawing.Size(156, 22)
         Me.PortBox.TabIndex = 4
         '
@@ -252,7 +252,7 @@ Partial Class EmailSettingsForm
         Me.ConnectionTypeBox.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.ConnectionTypeBox.FormattingEnabled = True
         Me.ConnectionTypeBox.Location = New System.Drawing.Point(127, 324)
-        Me.ConnectionTypeBox.Name = "cboConnectionType"
+        Me.ConnectionTypeBox.Name = "ConnectionTypeBox"
         Me.ConnectionTypeBox.Size = New System.Drawing.Size(213, 24)
         Me.ConnectionTypeBox.TabIndex = 7
         '
@@ -262,7 +262,7 @@ Partial Class EmailSettingsForm
         Me.ConnectionTypeLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ConnectionTypeLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.ConnectionTypeLabel.Location = New System.Drawing.Point(189, 306)
-        Me.ConnectionTypeLabel.Name = "lblTest"
+        Me.ConnectionTypeLabel.Name = "ConnectionTypeLabel"
         Me.ConnectionTypeLabel.Size = New System.Drawing.Size(100, 15)
         Me.ConnectionTypeLabel.TabIndex = 23
         Me.ConnectionTypeLabel.Text = "Connection Type:"
@@ -276,7 +276,7 @@ Partial Class EmailSettingsForm
         Me.PasswordDisplay.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PasswordDisplay.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.PasswordDisplay.Location = New System.Drawing.Point(258, 267)
-        Me.PasswordDisplay.Name = "lbl03"
+        Me.PasswordDisplay.Name = "PasswordDisplay"
         Me.PasswordDisplay.Size = New System.Drawing.Size(156, 22)
         Me.PasswordDisplay.TabIndex = 124
         Me.PasswordDisplay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -288,7 +288,7 @@ Partial Class EmailSettingsForm
         Me.NoteLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.NoteLabel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(152, Byte), Integer))
         Me.NoteLabel.Location = New System.Drawing.Point(110, 435)
-        Me.NoteLabel.Name = "lblPassword"
+        Me.NoteLabel.Name = "NoteLabel"
         Me.NoteLabel.Size = New System.Drawing.Size(210, 32)
         Me.NoteLabel.TabIndex = 133
         Me.NoteLabel.Text = "Gmail.com Note: Make sure to enable the " + _
