@@ -90,10 +90,10 @@ Public Class EmailSettingsForm
     Private Sub EmailSettingsForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         If HasUnsavedChanges = True Then
-            ' Answer 6 is Yes and runs SaveSettings. No closes without saving.
+            ' Yes runs SaveSettings. No closes without saving.
             intAnswer = MsgBox("Are you sure you want to exit? Any changes made to settings will be lost.", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Error")
             'Based on results from Yes/No prompt
-            If intAnswer = 6 Then
+            If intAnswer = MsgBoxResult.Yes Then
                 SaveSettings()
                 ' SaveSettings clears HasUnsavedChanges only once the settings are written. After a
                 ' failed check the window stays open with the edits.

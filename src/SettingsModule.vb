@@ -8,7 +8,7 @@ Module SettingsModule
     'The stored settings, written to disk by Settings.Save()
     Friend ReadOnly Settings As New StoredSettings
 
-    'What the last message box answered (6 is Yes)
+    'What the last message box answered
     Friend intAnswer As Integer
 
     'The text the password dialog hands back, empty when it was cancelled
