@@ -414,9 +414,8 @@ Public Class EmailSettingsForm
     End Sub
 
     ''' <summary>
-    ''' Shows a run of "z" characters, since StrDup repeats only the first character of its string.
-    ''' The run is the password length plus 0 to 4 random extra, so the exact length is hidden. For
-    ''' an 8-character password and 3 extra, 11 characters show.
+    ''' Shows a run of "z" characters: the password length plus 0 to 4 random extra, so the exact
+    ''' length is hidden. For an 8-character password and 3 extra, 11 characters show.
     ''' </summary>
     Private Function DisplayPasswordLength(ByVal strOriginalPassword As String) As Boolean
 
@@ -436,7 +435,7 @@ Public Class EmailSettingsForm
             intLeadingCharacterAmount = randomGenerator.Next(0, 5)
 
             'Build the masked password for display using the original length and the random added length
-            Me.PasswordDisplay.Text = StrDup(strOriginalPassword.Length + intLeadingCharacterAmount, "zzasdf")
+            Me.PasswordDisplay.Text = StrDup(strOriginalPassword.Length + intLeadingCharacterAmount, "z")
 
             Return True
 
